@@ -89,15 +89,15 @@ Public Class ShutdownForm
     Private Sub ShutdownForm_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim Fenster As Form
         Fenster = CType(sender, Form)
-        If Fenster.WindowState = FormWindowState.Minimized Then
+        If Fenster.WindowState = FormWindowState.Minimized AndAlso Not NotifyIcon.Visible Then
             NotifyIcon.Visible = True
             Me.Hide()
         End If
     End Sub
     Private Sub NotifyIcon_DoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.DoubleClick
-        NotifyIcon.Visible = False
         Me.Show()
         Me.WindowState = FormWindowState.Normal
+        NotifyIcon.Visible = False
     End Sub
 
     ' Change shutdown time (Hour, Minute)
