@@ -93,7 +93,6 @@ Public Class ShutdownFormTests
         Assert.Equal("01:29:59", form.LabelSeconds.Text)
         Pump(Function() form.LabelSeconds.Text <> "01:29:59")
         Assert.Equal("01:29:58", form.LabelSeconds.Text)
-        form.CountDown.Enabled = False
         form.Dispose()
     End Sub
 
@@ -114,7 +113,6 @@ Public Class ShutdownFormTests
         form.ButtonStartCountdown.PerformClick()
         Pump(Function() form.LabelSeconds.Text <> "")
         Assert.Equal("01:29:59", form.LabelSeconds.Text)
-        form.CountDown.Enabled = False
         form.Dispose()
     End Sub
 
