@@ -1,6 +1,6 @@
 Public Class ShutdownForm
 
-    Dim i As Long
+    Dim SecondsLeft As Long
     Dim ss As String = "60"
     Dim ButtonStartText As String = "Countdown starten"
     Dim ButtonStopText As String = "Countdown abbrechen"
@@ -36,12 +36,12 @@ Public Class ShutdownForm
     End Sub
 
     Private Sub CountDown_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountDown.Tick
-        If i > 0 Then
-            i -= 1
-            Dim Hours As String = Int(i / 60 / 60)
-            ' Worked example: i = 5399 gives 1 hour and Int(89.98 - 60) = 29 minutes.
-            Dim Minutes As String = Int(((i / 60) - (Hours * 60)))
-            ' Seconds count down apart from i. They start at "60" so the first tick shows 59, and
+        If SecondsLeft > 0 Then
+            SecondsLeft -= 1
+            Dim Hours As String = Int(SecondsLeft / 60 / 60)
+            ' Worked example: SecondsLeft = 5399 gives 1 hour and Int(89.98 - 60) = 29 minutes.
+            Dim Minutes As String = Int(((SecondsLeft / 60) - (Hours * 60)))
+            ' Seconds count down apart from SecondsLeft. They start at "60" so the first tick shows 59, and
             ' wrap from -1 back to 59.
             ss = Int(ss - 1)
             If ss = "-1" Then ss = "59"
@@ -73,7 +73,7 @@ Public Class ShutdownForm
             GroupBoxConfig.Enabled = False
             ButtonStartCountdown.Text = ButtonStopText
             ' Total seconds, e.g. 1 h 30 min gives 5400.
-            i = TimeHours.Value * 60 * 60 + TimeMinutes.Value * 60
+            SecondsLeft = TimeHours.Value * 60 * 60 + TimeMinutes.Value * 60
             CountDown.Enabled = True
             GroupBoxInfo.Enabled = True
         Else
