@@ -15,13 +15,13 @@ Public Class ShutdownForm
     End Sub
     Private Sub ShutdownForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If CountDown.Enabled Then
-            Dim Mc As MsgBoxResult
+            Dim Answer As MsgBoxResult
             If RadioButtonLangEnglish.Checked Then
-                Mc = MsgBox("Do you really want to close the program?" & vbLf & "(the countdown will be canceled and your pc will not shutdown)", vbYesNo)
+                Answer = MsgBox("Do you really want to close the program?" & vbLf & "(the countdown will be canceled and your pc will not shutdown)", vbYesNo)
             Else
-                Mc = MsgBox("Möchten Sie das Programm wirklich schliessen?" & vbLf & "(Der Countdown wird abgebrochen und der PC nicht heruntergefahren)", vbYesNo)
+                Answer = MsgBox("Möchten Sie das Programm wirklich schliessen?" & vbLf & "(Der Countdown wird abgebrochen und der PC nicht heruntergefahren)", vbYesNo)
             End If
-            If Mc = vbNo Then
+            If Answer = vbNo Then
                 e.Cancel = True
             End If
         End If
